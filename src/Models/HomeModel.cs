@@ -1,0 +1,11 @@
+using System.Collections.Generic;
+using System.Web;
+
+namespace MyShop.Models
+{
+    public class HomeModel
+    {
+        public List<Product> products { get; set; }
+        public List<Category> categories { get; set; }
+    }
+}
