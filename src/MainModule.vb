@@ -251,7 +251,7 @@ Module MainModule
         '
         'Целая часть - наши деньги. На сколько  это деньги из 1,2,5?
         '
-        Dim d As Double = CDec(Decimal.Truncate(money))
+        Dim d As Decimal = Decimal.Truncate(money)
         Dim nn As Byte
         Dim i As ULong
         '
