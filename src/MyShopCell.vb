@@ -32,9 +32,12 @@ Public Class MyShopCell
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As System.Windows.Forms.DataGridViewCellStyle)
         ' The base call runs first, and the grid has already created EditingControl by then. A
         ' Nothing value shows as empty text, while DBNull.Value makes CStr throw
-        ' InvalidCastException.
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' InvalidCastException. Under Mono the base call of the text box cell would put its own
+        ' text box in the grid's place, and Mono's grid attaches the control itself, so it is left out.
+        If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         Dim box As MyShopComboControl = CType(DataGridView.EditingControl, MyShopComboControl)
+        ' Mono's grid hands itself to the control only after this call, and the text's change needs it.
+        box.EditingControlDataGridView = DataGridView
         box.Text = CStr(Value)
     End Sub
 

@@ -102,7 +102,9 @@ Public Class frmMain
 
     Private Sub dgvSearchResult_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellValueChanged
 
-        If e.RowIndex >= 0 Then
+        ' The sum's own write (column 5) is not handled again: Mono's grid raises this event for
+        ' every write, also of an equal value and while a row is added, and would loop.
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex <> 5 Then
             Dim iCount As Integer = 0
             Integer.TryParse(dgvSearchResult.Rows(e.RowIndex).Cells(2).Value, iCount)
 
@@ -286,7 +288,9 @@ Public Class frmMain
     ''' </summary>
     Private Sub dgvSelected_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSelected.CellValueChanged
 
-        If e.RowIndex >= 0 Then
+        ' As above, the sum's own write (column 6) and the writes while a row is added, before it
+        ' has its product id in Tag, are not handled again.
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex <> 6 AndAlso dgvSelected.Rows(e.RowIndex).Tag IsNot Nothing Then
             Dim iCount As Integer = 0
             Integer.TryParse(dgvSelected.Rows(e.RowIndex).Cells(3).Value, iCount)
 

@@ -131,17 +131,18 @@ Public Class frmProductEdit
                     cmd.Parameters.Add("@comments", OleDbType.WChar).Value = Me.tbComments.Text
                     lite.ExecuteNonQuery(cmd)
 
-                    If Me.tbCount.Text > 0 Then
-                        ' This reuses the insert command with its eight parameters, so these
-                        ' placeholders must stay in the same order as in the INSERT above. OleDb
-                        ' binds ? by position, not by name. Matching every stored value finds the
-                        ' row just inserted, and the most recently updated row wins.
-                        cmd.CommandText = "SELECT TOP 1 id_products FROM products WHERE id_categories = 0 AND article = ?" & _
-                                " AND product_name = ? AND price = ? AND count = ? AND date_created = ? AND date_update = ?" & _
-                                " AND id_users = ? AND comments = ? ORDER BY date_update DESC"
-                        ' productId stays 0 when the lookup returns nothing.
-                        Integer.TryParse(lite.ExecuteScalar(cmd), productId)
+                    ' This reuses the insert command with its eight parameters, so these
+                    ' placeholders must stay in the same order as in the INSERT above. OleDb
+                    ' binds ? by position, not by name. Matching every stored value finds the
+                    ' row just inserted, and the most recently updated row wins. The new row of
+                    ' the list takes this id, whatever the stock.
+                    cmd.CommandText = "SELECT TOP 1 id_products FROM products WHERE id_categories = 0 AND article = ?" & _
+                            " AND product_name = ? AND price = ? AND count = ? AND date_created = ? AND date_update = ?" & _
+                            " AND id_users = ? AND comments = ? ORDER BY date_update DESC"
+                    ' productId stays 0 when the lookup returns nothing.
+                    Integer.TryParse(lite.ExecuteScalar(cmd), productId)
 
+                    If Me.tbCount.Text > 0 Then
                         ' A starting stock above zero is logged as an incoming movement (type 1)
                         ' with the full count.
                         cmd = New OleDbCommand("INSERT INTO reports (id_products, id_users, [type], [count], comments, date_created)" & _

@@ -13,9 +13,9 @@ Namespace My
                     txt &= Int(Rnd() * 1000).ToString
                 Next
                 txt &= Now.Ticks.ToString
-                ' TEMP comes from the user's stored environment variables, not this process's
-                ' environment.
-                __TempFolder = System.IO.Path.Combine(CStr(Environment.GetEnvironmentVariables(EnvironmentVariableTarget.User)("TEMP")), txt)
+                ' The folder is made in the system's temp folder: the user's stored TEMP, read
+                ' before, is not there under Mono, and the folder was never made.
+                __TempFolder = System.IO.Path.Combine(System.IO.Path.GetTempPath(), txt)
                 Dim dInf As System.IO.DirectoryInfo
                 dInf = New System.IO.DirectoryInfo(__TempFolder)
                 If Not dInf.Exists Then dInf.Create()
