@@ -82,7 +82,7 @@ End Module
 
 ''' <summary>
 ''' Answers, in order, each message box and modal window that opens while it lives: a handler the
-''' test gave takes the next one, else a message box is closed with OK. The texts of the message
+''' test gave takes the next one, else it is closed with OK. The texts of the message
 ''' boxes are kept in Messages. A handler's failure closes its window and fails the test.
 ''' </summary>
 Public Class Dialogs
@@ -113,7 +113,7 @@ Public Class Dialogs
                     ' Run after this tick, so that the boxes the handler opens are answered too.
                     Dim handler As Action(Of Form) = Handlers.Dequeue()
                     f.BeginInvoke(New MethodInvoker(Sub() Handle(f, handler)))
-                ElseIf text IsNot Nothing Then
+                Else
                     f.DialogResult = DialogResult.OK
                 End If
             End If
