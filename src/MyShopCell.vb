@@ -30,10 +30,10 @@ Public Class MyShopCell
     End Property
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As System.Windows.Forms.DataGridViewCellStyle)
-        ' The base call runs first, and the grid has already created EditingControl by then. A
-        ' Nothing value shows as empty text, while DBNull.Value makes CStr throw
-        ' InvalidCastException. Under Mono the base call of the text box cell would put its own
-        ' text box in the grid's place, and Mono's grid attaches the control itself, so it is left out.
+        ' The grid has already created EditingControl by then. A Nothing value shows as empty
+        ' text, while DBNull.Value makes CStr throw InvalidCastException. The base call is made
+        ' on .NET only: under Mono the text box cell's base call puts its own text box in the
+        ' grid's place, and Mono's grid attaches the control itself.
         If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         Dim box As MyShopComboControl = CType(DataGridView.EditingControl, MyShopComboControl)
         ' Mono's grid hands itself to the control only after this call, and the text's change needs it.

@@ -13,8 +13,8 @@ Namespace My
                     txt &= Int(Rnd() * 1000).ToString
                 Next
                 txt &= Now.Ticks.ToString
-                ' The folder is made in the system's temp folder: the user's stored TEMP, read
-                ' before, is not there under Mono, and the folder was never made.
+                ' The folder is made in the system's temp folder. The user's stored TEMP, read
+                ' here before, does not exist under Mono, so no folder was made.
                 __TempFolder = System.IO.Path.Combine(System.IO.Path.GetTempPath(), txt)
                 Dim dInf As System.IO.DirectoryInfo
                 dInf = New System.IO.DirectoryInfo(__TempFolder)
