@@ -1,5 +1,3 @@
-Imports System.IO
-Imports System.Text
 Imports Xunit
 
 Namespace MyShop
@@ -174,7 +172,7 @@ Public Class AdminTests
     <Fact>
     Public Sub SalesReportListsAndPrintsTheProductsReceipts()
         NewDatabase()
-        __TempFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
+        NewTempFolder()
         Dim id As Integer = AddProduct("A-1", "Ручка", 10, 7)
         Dim other As Integer = AddProduct("B-2", "Тетрадь", 25, 3)
         AddSale(id, 1, 10, Now.AddMonths(-2))
@@ -192,7 +190,7 @@ Public Class AdminTests
                      End Sub)
             edit.btnBookings.PerformClick()
             Assert.Empty(d.Messages)
-            Dim page As String = File.ReadAllText(Path.Combine(__TempFolder, "myshop-iii-" & receipt & ".html"), Encoding.GetEncoding(1251))
+            Dim page As String = ReadPrint("myshop-iii-" & receipt & ".html")
             Assert.Contains("Товарный чек № " & receipt.ToString("d5"), page)
             Assert.Contains("Двадцать рублей 00 копеек", page)
         End Using

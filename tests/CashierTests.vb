@@ -1,5 +1,3 @@
-Imports System.IO
-Imports System.Text
 Imports Xunit
 
 Namespace MyShop
@@ -12,8 +10,18 @@ Public Class CashierTests
         Return frm
     End Function
 
-    Private Function ReadPrint(ByVal name As String) As String
-        Return File.ReadAllText(Path.Combine(__TempFolder, name), Encoding.GetEncoding(1251))
+    ''' <summary>
+    ''' Opens the sales window over two products and chooses 2 of the first and 1 of the second.
+    ''' </summary>
+    Private Function ChooseTwoProducts() As frmMain
+        AddProduct("A-1", "Ручка", 10, 7)
+        AddProduct("B-2", "Тетрадь", 25, 3)
+        Dim frm As frmMain = OpenSalesWindow()
+        EnterQuantity(frm.dgvSearchResult, 4, 0, "2")
+        ClickCell(frm.dgvSearchResult, 6, 0)
+        EnterQuantity(frm.dgvSearchResult, 4, 1, "1")
+        ClickCell(frm.dgvSearchResult, 6, 1)
+        Return frm
     End Function
 
     ' Job 1: the user list, then a cashier's login opens the sales window and stores last_date.
@@ -93,14 +101,8 @@ Public Class CashierTests
     <Fact>
     Public Sub ChosenProductsMakeTheSaleList()
         NewDatabase()
-        AddProduct("A-1", "Ручка", 10, 7)
-        AddProduct("B-2", "Тетрадь", 25, 3)
         Using d As New Dialogs
-            Dim frm As frmMain = OpenSalesWindow()
-            EnterQuantity(frm.dgvSearchResult, 4, 0, "2")
-            ClickCell(frm.dgvSearchResult, 6, 0)
-            EnterQuantity(frm.dgvSearchResult, 4, 1, "1")
-            ClickCell(frm.dgvSearchResult, 6, 1)
+            Dim frm As frmMain = ChooseTwoProducts()
             Assert.Equal(2, frm.dgvSelected.Rows.Count)
             Assert.Equal(20.0, CDbl(frm.dgvSelected.Rows(0).Cells(6).Value))
             Assert.Equal(String.Format("{0:##,###,##0.00}", 45) & " руб.", frm.lblTotalPrice.Text)
@@ -166,15 +168,9 @@ Public Class CashierTests
     <Fact>
     Public Sub SaleWritesTheReceiptAndLowersTheStock()
         NewDatabase()
-        __TempFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
-        AddProduct("A-1", "Ручка", 10, 7)
-        AddProduct("B-2", "Тетрадь", 25, 3)
+        NewTempFolder()
         Using d As New Dialogs
-            Dim frm As frmMain = OpenSalesWindow()
-            EnterQuantity(frm.dgvSearchResult, 4, 0, "2")
-            ClickCell(frm.dgvSearchResult, 6, 0)
-            EnterQuantity(frm.dgvSearchResult, 4, 1, "1")
-            ClickCell(frm.dgvSearchResult, 6, 1)
+            Dim frm As frmMain = ChooseTwoProducts()
             d.Answer(Sub(receipt)
                          Dim order As frmOrderList = CType(receipt, frmOrderList)
                          Assert.Equal("Товарный чек № 00001", order.Text)
@@ -229,7 +225,7 @@ Public Class CashierTests
     <Fact>
     Public Sub DetailedReportListsAndPrintsTheReceipts()
         NewDatabase()
-        __TempFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
+        NewTempFolder()
         Dim id As Integer = AddProduct("A-1", "Ручка", 10, 7)
         AddSale(id, 1, 10, Now.AddDays(-1))
         Dim receipt As Integer = AddSale(id, 3, 10, Now)

@@ -27,6 +27,20 @@ Public Module Shop
     End Function
 
     ''' <summary>
+    ''' Points the program's temp folder, where receipts are printed, at a new folder.
+    ''' </summary>
+    Public Sub NewTempFolder()
+        __TempFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
+    End Sub
+
+    ''' <summary>
+    ''' Reads a printed receipt from the temp folder in the code page it is written in.
+    ''' </summary>
+    Public Function ReadPrint(ByVal name As String) As String
+        Return File.ReadAllText(Path.Combine(__TempFolder, name), Text.Encoding.GetEncoding(1251))
+    End Function
+
+    ''' <summary>
     ''' Adds a product as the catalogue holds it and returns its id.
     ''' </summary>
     Public Function AddProduct(ByVal article As String, ByVal name As String, ByVal price As Double, ByVal count As Integer) As Integer
