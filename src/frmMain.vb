@@ -523,6 +523,7 @@ Public Class frmMain
             newFrmOrderList.Tag = iIDBookings
             newFrmOrderList.Owner = Me
             newFrmOrderList.ShowDialog()
+            newFrmOrderList.Dispose()
 
             ' On the search tab the results are cleared because their stock is now stale. On the
             ' all-products tab the shown stock is lowered locally, relying on entry i of
@@ -851,6 +852,7 @@ Public Class frmMain
             Dim frm As New frmReport()
             frm.Owner = Me
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             MsgBox("Ошибка. Не удалось сформировать отчет." & vbCrLf & _
                    vbCrLf & _

@@ -247,6 +247,7 @@ Public Class frmProductEdit
         frm.ProductName.Text = Me.tbProductName.Text & " (арт. № " & Me.tbArticle.Text & ")"
         frm.Owner = Me
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnBookings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBookings.Click
@@ -255,6 +256,7 @@ Public Class frmProductEdit
         frm.ProductName.Text = Me.tbProductName.Text & " (арт. № " & Me.tbArticle.Text & ")"
         frm.Owner = Me
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub tbArticle_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbArticle.TextChanged

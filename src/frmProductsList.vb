@@ -93,6 +93,7 @@ Public Class frmProductsList
         frmEdit.Tag = 0
         frmEdit.Owner = Me
         frmEdit.ShowDialog()
+        frmEdit.Dispose()
         ' Only the counters are refreshed here. The grid is not reloaded.
         UpdateStat()
     End Sub
@@ -105,6 +106,7 @@ Public Class frmProductsList
             frmEdit.Tag = dgvSearchResult.Rows(e.RowIndex).Tag
             frmEdit.Owner = Me
             frmEdit.ShowDialog()
+            frmEdit.Dispose()
             UpdateStat()
         ElseIf e.ColumnIndex = 5 Then
             If MsgBox(String.Format("Вы действительно хотите удалить товар ""{0}"" (арт. № {1}) из базы данных?" & vbCrLf _
