@@ -2,8 +2,9 @@
 ' Mono does not have. It holds only the members that MyShop calls and hands the work on to SQLite
 ' through Mono.Data.Sqlite: the Data Source of the connection string (data.mdb) is opened as an
 ' SQLite database, built from src/schema.sql. The program's Jet SQL is taken as written: ? bound
-' by position, [names], SELECT TOP n, DateDiff('y', a, b) and LIKE with any case of any letter. Types defined here win over those of
-' the same name in System.Data.dll, so the forms reach them with no change.
+' by position, [names], SELECT TOP n, DateDiff('y', a, b) and LIKE with any case of any letter.
+' Types defined here win over those of the same name in System.Data.dll, so the forms reach them
+' with no change.
 Imports System.Data.Common
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
@@ -54,9 +55,6 @@ Public Class OleDbCommand
     Public Property CommandText As String
     Public Property Connection As OleDbConnection
     Public ReadOnly Property Parameters As New OleDbParameterCollection
-
-    Public Sub New()
-    End Sub
 
     Public Sub New(ByVal commandText As String)
         Me.CommandText = commandText

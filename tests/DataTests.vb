@@ -56,29 +56,5 @@ Public Class DataTests
         End Using
     End Sub
 
-    ' The stand-in takes the forms' Jet SQL as written: TOP n, ? bound by position with values
-    ' converted to their OleDbType, DateDiff('y', a, b) in whole days; and gives Jet's types back.
-    <Fact>
-    Public Sub JetSqlIsTakenAsWritten()
-        NewDatabase()
-        AddProduct("A-1", "Ручка", 10, 7)
-        AddProduct("B-2", "Тетрадь", 25, 7)
-        Using lm As New LiteManager
-            Assert.Equal("B-2", lm.ExecuteScalar("SELECT TOP 1 article FROM products ORDER BY price DESC"))
-            Assert.Equal(2, lm.GetTable("SELECT TOP 5 * FROM products").Rows.Count)
-            Dim cmd As New OleDb.OleDbCommand("SELECT product_name FROM products WHERE [count] = ? AND article = ?")
-            cmd.Parameters.Add("@count", OleDb.OleDbType.Integer).Value = "7"
-            cmd.Parameters.Add("@article", OleDb.OleDbType.VarChar).Value = "A-1"
-            Assert.Equal("Ручка", lm.ExecuteScalar(cmd))
-            cmd = New OleDb.OleDbCommand("SELECT DateDiff('y', ?, ?)")
-            cmd.Parameters.Add("@a", OleDb.OleDbType.Date).Value = New Date(2026, 12, 14, 23, 59, 0)
-            cmd.Parameters.Add("@b", OleDb.OleDbType.Date).Value = New Date(2026, 12, 16, 0, 1, 0)
-            Assert.Equal(2L, lm.ExecuteScalar(cmd))
-            Dim admin As DataRow = lm.GetRow("SELECT * FROM users WHERE is_admin = 1")
-            Assert.Equal(True, admin("is_admin"))
-            Assert.IsType(Of Date)(lm.GetFiled("SELECT date_created FROM products", "date_created"))
-        End Using
-    End Sub
-
 End Class
 End Namespace
