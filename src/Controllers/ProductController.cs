@@ -10,6 +10,14 @@ namespace MyShop.Controllers
     public class ProductController : Controller
     {
         MyShopEntities db = new MyShopEntities();
+        static readonly string[] imageExtensions = { ".jpg", ".jpeg", ".png", ".gif", ".bmp" };
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) db.Dispose();
+            base.Dispose(disposing);
+        }
+
         [HttpPost]
         public ActionResult Search(string pname)
         {
@@ -54,7 +62,7 @@ namespace MyShop.Controllers
         {
             if (Security.SessionManager.User == null)
             {
-                return View("/User/Login");
+                return RedirectToAction("Login", "User");
             }
             try
             {
@@ -68,6 +76,11 @@ namespace MyShop.Controllers
                     if (file.FileName != "")
                     {
                         string path = System.IO.Path.GetExtension(file.FileName);
+                        if (!imageExtensions.Contains(path.ToLowerInvariant()))
+                        {
+                            TempData["AddProduct"] = "false";
+                            return RedirectToAction("ManageProducts");
+                        }
                         string filename = Guid.NewGuid().ToString() + path;
                         var imgURL = System.IO.Path.Combine(Server.MapPath("~/Images"), filename);
                         file.SaveAs(imgURL);
@@ -109,7 +122,11 @@ namespace MyShop.Controllers
         [HttpPost]
         public ActionResult Update(int id,string name,string desc,string img,int cat,double price)
         {
-            string pic = "";
+            if (Security.SessionManager.User == null)
+            {
+                return RedirectToAction("Login", "User");
+            }
+            string pic = img;
             string filename = "";
                 if (Request.Files["newImg"] != null)
                 {
@@ -117,6 +134,11 @@ namespace MyShop.Controllers
                     if (file.FileName != "")
                     {
                         string path = System.IO.Path.GetExtension(file.FileName);
+                        if (!imageExtensions.Contains(path.ToLowerInvariant()))
+                        {
+                            TempData["UpdateProduct"] = "false";
+                            return RedirectToAction("ManageProducts");
+                        }
                         filename = Guid.NewGuid().ToString() + path;
                         pic = filename;
                         var imgURL = System.IO.Path.Combine(Server.MapPath("~/Images"), filename);
@@ -158,7 +180,7 @@ namespace MyShop.Controllers
         {
             if (Security.SessionManager.User == null)
             {
-                return View("/User/Login");
+                return RedirectToAction("Login", "User");
             }
             
             try

@@ -12,6 +12,12 @@ namespace MyShop.Controllers
     {
         MyShopEntities db = new MyShopEntities();
 
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) db.Dispose();
+            base.Dispose(disposing);
+        }
+
         // GET: User/Login
         public ActionResult Login()
         {
@@ -147,7 +153,7 @@ namespace MyShop.Controllers
                     cart.product_id = pid;
                     db.Carts.Add(cart);
                     db.SaveChanges();
-                    int total_items_in_cart = db.Carts.ToList().Count();
+                    int total_items_in_cart = db.Carts.Where(x => x.user_id == id).Count();
                     ViewData["total_cart_items"] = total_items_in_cart;
 
                     TempData["add_product"] = "true";
@@ -234,7 +240,7 @@ namespace MyShop.Controllers
                     db.Carts.Add(cart);
                     db.SaveChanges();
                     // count number of items in cart
-                    int total_items_in_cart = db.Carts.ToList().Count();
+                    int total_items_in_cart = db.Carts.Where(x => x.user_id == id).Count();
                     ViewData["total_cart_items"] = total_items_in_cart;
 
                     // alert message
@@ -286,6 +292,10 @@ namespace MyShop.Controllers
             }
         public ActionResult AdminPanel()
         {
+            if (SessionManager.User == null || SessionManager.User.isAdmin != true)
+            {
+                return RedirectToAction("Login");
+            }
             return View();
         }
     }
