@@ -379,13 +379,15 @@ Public Class LiteManager
     ''' <remarks></remarks>
     Public Function GetFiled(ByVal Sql As String, ByVal FieldName As String) As Object
         Dim dr As DataRow = Me.GetRow(Sql)
-        ' The field is looked up by column name, and a name not in the result raises an
-        ' ArgumentException.
+        ' Nothing when no row matched. The field is looked up by column name, and a name not in
+        ' the result raises an ArgumentException.
+        If dr Is Nothing Then Return Nothing
         Return dr(FieldName)
     End Function
 
     Public Function GetFiled(ByVal Cmd As OleDb.OleDbCommand, ByVal FieldName As String) As Object
         Dim dr As DataRow = Me.GetRow(Cmd)
+        If dr Is Nothing Then Return Nothing
         Return dr(FieldName)
     End Function
 

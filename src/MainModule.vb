@@ -27,12 +27,13 @@ Module MainModule
         nd = "00"
         sd = ""
 
-        ' A culture's comma separator becomes a point, so the split below works in any culture.
-        sd = d.ToString.Replace(",", ".")
+        ' The price is written with two decimals, and a culture's comma separator becomes a point,
+        ' so the split below works in any culture.
+        sd = d.ToString("0.00").Replace(",", ".")
 
         If sd.IndexOf(".") <> -1 Then
-            ' The fraction is padded to two digits, so 1200.5 gives "1200 руб. 50 коп."; with no
-            ' point, nd stays "00".
+            ' The fraction has two digits, so 1200.5 gives "1200 руб. 50 коп." and 10 / 3 gives
+            ' "3 руб. 33 коп."
             nd = sd.Substring(sd.IndexOf(".") + 1).PadRight(2, "0"c)
             sd = sd.Substring(0, sd.IndexOf("."))
         End If
@@ -110,8 +111,9 @@ Module MainModule
 
 
         ' NumberStyles.Any also accepts signs, currency symbols, exponents and parentheses, so
-        ' "(5)" parses as -5. Empty or non-numeric text gives [default].
-        If Not Double.TryParse(System.Text.RegularExpressions.Regex.Replace(value.Trim, ",|\.", sep), System.Globalization.NumberStyles.Any, System.Threading.Thread.CurrentThread.CurrentCulture, result) Then
+        ' "(5)" parses as -5. A number is read through its text. Empty or non-numeric text, DBNull
+        ' and Nothing give [default].
+        If Not Double.TryParse(System.Text.RegularExpressions.Regex.Replace(Convert.ToString(value).Trim, ",|\.", sep), System.Globalization.NumberStyles.Any, System.Threading.Thread.CurrentThread.CurrentCulture, result) Then
             result = [default]
         End If
         Return result

@@ -209,9 +209,9 @@ Public Class MyShopComboControl
 
     ' When User Finishes Editing We Check Their Entry Here.
     Protected Overrides Sub OnValidated(ByVal e As System.EventArgs)
-        ' Text not picked from the list is appended to it, so the new number is offered in later
-        ' suggestions.
-        If MyBase.SelectedIndex = -1 Then
+        ' A number typed, not picked from the list and not in it yet, is appended to it, so it is
+        ' offered in later suggestions.
+        If MyBase.SelectedIndex = -1 AndAlso MyBase.Text <> "" AndAlso MyBase.FindStringExact(MyBase.Text) = -1 Then
             MyBase.Items.Add(MyBase.Text)
         End If
         MyBase.OnValidated(e)

@@ -82,7 +82,7 @@ Public Class ShopPanel
             _Title.BackColor = _HeadColor
             _Title.TextAlign = ContentAlignment.MiddleLeft
             _Title.Font = New Font(Font.FontFamily, 10.0!, FontStyle.Bold)
-            _Title.ForeColor = Me.ForeColor
+            _Title.ForeColor = _ForeColor
             MyBase.Controls.Add(_Title)
         End If
     End Sub

@@ -5,7 +5,8 @@ Public Class frmMain
     ''' <summary>
     ''' Row indexes into dgvSearchResult, one per item added to dgvSelected and in the same order.
     ''' Entry i belongs to dgvSelected row i, and after a sale entry i is used to lower the stock
-    ''' shown on that search row. The indexes point into the search grid as it is currently loaded.
+    ''' shown on that search row. The indexes point into the search grid as it is currently loaded:
+    ''' loading the full list again points them at their products' new rows.
     ''' </summary>
     Dim aSelectedIndex As New ArrayList
 
@@ -124,7 +125,7 @@ Public Class frmMain
     Private Sub dgvSearchResult_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellContentClick
 
         ' Column 6 is the "Выбрать" button.
-        If e.ColumnIndex = 6 Then
+        If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
 
             Dim bAlreadyInList As Boolean = False
 
@@ -262,7 +263,7 @@ Public Class frmMain
     Private Sub dgvSelected_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSelected.CellContentClick
         ' Column 7 is the "Удалить" button. RowsRemoved then renumbers the list and updates the
         ' total.
-        If e.ColumnIndex = 7 Then
+        If e.ColumnIndex = 7 AndAlso e.RowIndex >= 0 Then
             If MsgBox( _
                     String.Format("Удалить ""{0} (арт. № {1})"" из списка товаров подготовленных к продаже?", _
                                   dgvSelected.Rows(e.RowIndex).Cells(2).Value, _
@@ -276,7 +277,7 @@ Public Class frmMain
             ' Keeps aSelectedIndex the same length and order as dgvSelected after a row is
             ' removed.
             If e.RowIndex <= aSelectedIndex.Count - 1 Then
-                aSelectedIndex.Remove(aSelectedIndex.Item(e.RowIndex))
+                aSelectedIndex.RemoveAt(e.RowIndex)
             End If
 
         End If
@@ -752,6 +753,9 @@ Public Class frmMain
                     )
 
                     dgvSearchResult.Rows(dgvSearchResult.Rows.Count - 1).Tag = row("id_products")
+                    For i As Integer = 0 To dgvSelected.Rows.Count - 1
+                        If dgvSelected.Rows(i).Tag = row("id_products") Then aSelectedIndex(i) = dgvSearchResult.Rows.Count - 1
+                    Next
 
                     If index = 1 Then
                         dgvSearchResult.Rows(dgvSearchResult.Rows.Count - 1).Cells(4).Style.BackColor = Color.FromArgb(250, 230, 230)

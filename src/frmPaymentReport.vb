@@ -143,7 +143,7 @@ Public Class frmPaymentReport
 
     Private Sub dgvReport_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvReport.CellContentClick
         ' Кнопка Печать
-        If e.ColumnIndex = 5 Then
+        If e.ColumnIndex = 5 AndAlso e.RowIndex >= 0 Then
             Try
                 Dim xText As String = ""
                 Using gm As LiteManager = New LiteManager
@@ -186,7 +186,7 @@ Public Class frmPaymentReport
                     xText = xText.Replace("{4}", MoneyToWord(total, 0))
                     xText = xText.Replace("{5}", total.ToString("##,###,##0.00"))
                 End Using
-                Using fs As FileStream = New FileStream(Path.Combine(__TempFolder, "myshop-iii-" & dgvReport.Rows(e.RowIndex).Tag.ToString & ".html"), FileMode.OpenOrCreate, FileAccess.Write, FileShare.Read)
+                Using fs As FileStream = New FileStream(Path.Combine(__TempFolder, "myshop-iii-" & dgvReport.Rows(e.RowIndex).Tag.ToString & ".html"), FileMode.Create, FileAccess.Write, FileShare.Read)
                     ' The file is written in code page 1251.
                     Using sw As StreamWriter = New StreamWriter(fs, Encoding.GetEncoding(1251))
                         sw.Write(xText)

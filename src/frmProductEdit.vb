@@ -137,7 +137,7 @@ Public Class frmProductEdit
                     ' row just inserted, and the most recently updated row wins. The new row of
                     ' the list takes this id, whatever the stock.
                     cmd.CommandText = "SELECT TOP 1 id_products FROM products WHERE id_categories = 0 AND article = ?" & _
-                            " AND product_name = ? AND price = ? AND count = ? AND date_created = ? AND date_update = ?" & _
+                            " AND product_name = ? AND price = ? AND [count] = ? AND date_created = ? AND date_update = ?" & _
                             " AND id_users = ? AND comments = ? ORDER BY date_update DESC"
                     ' productId stays 0 when the lookup returns nothing.
                     Integer.TryParse(lite.ExecuteScalar(cmd), productId)

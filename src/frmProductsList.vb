@@ -100,7 +100,8 @@ Public Class frmProductsList
 
     Private Sub dgvSearchResult_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellContentClick
         ' Columns 4 and 5 are the edit and delete button columns, so these indexes follow the
-        ' column order set in the designer.
+        ' column order set in the designer. A click on a header (row -1) does nothing.
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 4 Then
             Dim frmEdit As New frmProductEdit(dgvSearchResult.Rows(e.RowIndex))
             frmEdit.Tag = dgvSearchResult.Rows(e.RowIndex).Tag

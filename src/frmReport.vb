@@ -115,7 +115,7 @@ Public Class frmReport
 
     Private Sub dgvReport_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvReport.CellContentClick
         ' Column 4 is the "Детали" button column.
-        If e.ColumnIndex = 4 Then
+        If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
             ' Печатаем чек
             Try
                 Dim html As String = ""
@@ -150,8 +150,8 @@ Public Class frmReport
                     html = html.Replace("{5}", summBookings.ToString("##,###,##0.00"))
                 End Using
 
-                ' One file per receipt id, so printing the same receipt again reuses its file.
-                Using temphtmlstream As New FileStream(Path.Combine(__TempFolder, "myshop-ii-" & dgvReport.Rows(e.RowIndex).Tag.ToString & ".html"), FileMode.OpenOrCreate, FileAccess.Write, FileShare.Read)
+                ' One file per receipt id, so printing the same receipt again overwrites its file.
+                Using temphtmlstream As New FileStream(Path.Combine(__TempFolder, "myshop-ii-" & dgvReport.Rows(e.RowIndex).Tag.ToString & ".html"), FileMode.Create, FileAccess.Write, FileShare.Read)
                     ' The page is written in code page 1251 for its Cyrillic text.
                     Using cf1 As New StreamWriter(temphtmlstream, System.Text.Encoding.GetEncoding(1251))
                         cf1.Write(html)

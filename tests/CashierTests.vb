@@ -229,6 +229,8 @@ Public Class CashierTests
         Dim id As Integer = AddProduct("A-1", "Ручка", 10, 7)
         AddSale(id, 1, 10, Now.AddDays(-1))
         Dim receipt As Integer = AddSale(id, 3, 10, Now)
+        ' A longer page left from an earlier print of the receipt is overwritten whole.
+        IO.File.WriteAllText(IO.Path.Combine(__TempFolder, "myshop-ii-" & receipt & ".html"), New String("~"c, 100000))
         Using d As New Dialogs
             Dim frm As frmMain = OpenSalesWindow()
             d.Answer(Sub(f)
@@ -246,6 +248,7 @@ Public Class CashierTests
             Dim page As String = ReadPrint("myshop-ii-" & receipt & ".html")
             Assert.Contains("Товарный чек № " & receipt.ToString("d5"), page)
             Assert.Contains("Тридцать рублей 00 копеек", page)
+            Assert.DoesNotContain("~~", page)
         End Using
     End Sub
 

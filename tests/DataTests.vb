@@ -48,6 +48,8 @@ Public Class DataTests
         Using lm As New LiteManager
             Assert.Null(lm.GetRow("SELECT * FROM products"))
             Assert.Null(lm.GetFileds("SELECT * FROM products", {"article"}))
+            Assert.Null(lm.GetFiled("SELECT * FROM products", "article"))
+            Assert.Null(lm.GetFiled(New OleDb.OleDbCommand("SELECT * FROM products"), "article"))
             Assert.Null(lm.ExecuteScalar("SELECT article FROM products"))
             Assert.NotNull(Assert.Throws(Of Exception)(Sub() lm.GetTable("SELECT * FROM nowhere")).InnerException)
         End Using

@@ -7,9 +7,11 @@ Public Class MoneyTests
     <Fact>
     Public Sub MoneyHelpersFormatReadAndSpellPrices()
         Assert.Equal("1200 руб. 50 коп.", GetPrice(1200.5))
+        Assert.Equal("3 руб. 33 коп.", GetPrice(10 / 3))
         Assert.Equal("Одна тысяча двести тридцать четыре рубля 56 копеек", MoneyToWord(1234.56))
         Assert.Equal(12.5, StringToDouble("12,5"))
         Assert.Equal(12.5, ObjectToDouble("12.5"))
+        Assert.Equal(12.5, ObjectToDouble(12.5))
     End Sub
 
     <Fact>
@@ -30,6 +32,7 @@ Public Class MoneyTests
     <Fact>
     Public Sub ObjectToDoubleFallsBackToTheDefault()
         Assert.Equal(7, ObjectToDouble(DBNull.Value, 7, True))
+        Assert.Equal(0, ObjectToDouble(DBNull.Value))
         Assert.Equal(3, StringToDouble("abc", 3))
         Assert.Equal(0, StringToDouble(""))
         Assert.Equal(-5, StringToDouble("(5)"))
