@@ -106,14 +106,12 @@ Public Class LiteManager
             Dim Command As New OleDb.OleDbCommand(strSQL, Connection)
             Dim DataAdapter As New OleDb.OleDbDataAdapter(Command)
             Dim DataSet As New DataSet("DefaultTable")
-            Dim newDt As New DataTable
             ' CurrentPage is passed as the zero-based start record, not a page number. For
             ' example, CurrentPage 20 with PageCountPerList 10 returns records 20 to 29. A
             ' PageCountPerList of 0 returns every record from the start onward. Skipped rows are
             ' still read from the database.
             DataAdapter.Fill(DataSet, CurrentPage, PageCountPerList, "DefaultTable")
-            newDt = DataSet.Tables("DefaultTable")
-            DataTable = newDt
+            DataTable = DataSet.Tables("DefaultTable")
         Catch ex As Exception
             _exception = ex
         Finally
@@ -136,10 +134,8 @@ Public Class LiteManager
             Command.Connection = Connection
             Dim DataAdapter As New OleDb.OleDbDataAdapter(Command)
             Dim DataSet As New DataSet("DefaultTable")
-            Dim newDt As New DataTable
             DataAdapter.Fill(DataSet, CurrentPage, PageCountPerList, "DefaultTable")
-            newDt = DataSet.Tables("DefaultTable")
-            DataTable = newDt
+            DataTable = DataSet.Tables("DefaultTable")
         Catch ex As Exception
             _exception = ex
         Finally

@@ -25,7 +25,6 @@ Module MainModule
         End If
 
         nd = "00"
-        sd = ""
 
         ' The price is written with two decimals, and a culture's comma separator becomes a point,
         ' so the split below works in any culture.
@@ -202,8 +201,8 @@ Module MainModule
         Dim hundreds As Byte
         Dim b As Boolean
         'Число разбито на части по одной тысяче
-        While CDec(Value) > 0
-            ns = CUShort(CDec(Value) Mod 1000)
+        While Value > 0
+            ns = CUShort(Value Mod 1000)
             Value = CULng((Value - ns) / 1000)
             ' An all-zero group adds nothing, so 1000000 reads "Один миллион" with no "тысяч".
             ' part still advances.
@@ -275,7 +274,7 @@ Module MainModule
         '
         'Теперь сами копейки
         '
-        nn = Decimal.ToByte(CDec((money - d) * 100))
+        nn = Decimal.ToByte((money - d) * 100)
         '
         s &= " " & IIf(nn < 10, "0", "") & nn.ToString & " "
         If nn > 19 Then

@@ -201,7 +201,7 @@ Public Class MyShopComboControl
         ' would put 10 before 2.
         Me.Sorted = False
 
-        For j As Integer = 1 To 10 * 2
+        For j As Integer = 1 To 20
             ' These items are Integers, while entries added on validation are Strings.
             MyBase.Items.Add(j)
         Next

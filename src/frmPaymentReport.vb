@@ -66,9 +66,9 @@ Public Class frmPaymentReport
                 ' and 6000 rows gives 1200. With 1000 rows or fewer, the step stays 0 and every
                 ' row updates the bar.
                 If ProgressBar1.Maximum > 1000 AndAlso ProgressBar1.Maximum < 5000 Then
-                    percent = CInt(Math.Round(ProgressBar1.Maximum * 10 / 100))
+                    percent = CInt(ProgressBar1.Maximum * 10 / 100)
                 ElseIf ProgressBar1.Maximum > 5000 Then
-                    percent = CInt(Math.Round(ProgressBar1.Maximum * 20 / 100))
+                    percent = CInt(ProgressBar1.Maximum * 20 / 100)
                 End If
 
                 lastdate = New Date

@@ -44,7 +44,6 @@ Public Class frmProductsList
                 ProgressBar1.Maximum = result.Rows.Count
                 Dim stepProgress As Integer = 0
                 Dim progress As Integer = 0
-                Dim n As Integer = 0
                 ' The bar refreshes in steps rather than on every row. For example, 3000 rows
                 ' gives a step of 300, and 10000 rows gives a step of 2000.
                 If (ProgressBar1.Maximum > 1000) AndAlso (ProgressBar1.Maximum < 5000) Then
@@ -69,8 +68,6 @@ Public Class frmProductsList
                         ProgressBar1.Value = progress
                         Application.DoEvents()
                     End If
-                    n = n + 1
-                    If n > 1 Then n = 0
                 Next
                 ProgressBar1.Value = progress
                 Application.DoEvents()

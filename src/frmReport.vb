@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Data
 Imports System.Data.OleDb
 
 Namespace MyShop
