@@ -373,7 +373,7 @@ Public Class LiteManager
     ''' <param name="FieldName"></param>
     ''' <returns>Object</returns>
     ''' <remarks></remarks>
-    Public Function GetFiled(ByVal Sql As String, ByVal FieldName As String) As Object
+    Public Function GetField(ByVal Sql As String, ByVal FieldName As String) As Object
         Dim dr As DataRow = Me.GetRow(Sql)
         ' Nothing when no row matched. The field is looked up by column name, and a name not in
         ' the result raises an ArgumentException.
@@ -381,7 +381,7 @@ Public Class LiteManager
         Return dr(FieldName)
     End Function
 
-    Public Function GetFiled(ByVal Cmd As OleDb.OleDbCommand, ByVal FieldName As String) As Object
+    Public Function GetField(ByVal Cmd As OleDb.OleDbCommand, ByVal FieldName As String) As Object
         Dim dr As DataRow = Me.GetRow(Cmd)
         If dr Is Nothing Then Return Nothing
         Return dr(FieldName)
@@ -395,7 +395,7 @@ Public Class LiteManager
     ''' <param name="FieldsName">Array of string</param>
     ''' <returns>Array of Object</returns>
     ''' <remarks></remarks>
-    Public Function GetFileds(ByVal Sql As String, ByVal FieldsName() As String) As Object()
+    Public Function GetFields(ByVal Sql As String, ByVal FieldsName() As String) As Object()
         Dim dr As DataRow = Me.GetRow(Sql)
         ' Nothing means no row matched, so callers must check before indexing. Otherwise values
         ' come back in the order of FieldsName, one per entry, duplicates included. An empty
@@ -408,7 +408,7 @@ Public Class LiteManager
         Return Result.ToArray
     End Function
 
-    Public Function GetFileds(ByVal Cmd As OleDb.OleDbCommand, ByVal FieldsName() As String) As Object()
+    Public Function GetFields(ByVal Cmd As OleDb.OleDbCommand, ByVal FieldsName() As String) As Object()
         Dim dr As DataRow = Me.GetRow(Cmd)
         ' This has the same contract as the string overload: Nothing when no row matches.
         If dr Is Nothing Then Return Nothing

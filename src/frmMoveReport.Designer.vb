@@ -29,7 +29,7 @@ Partial Class frmMoveReport
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMoveReport))
-        Me.ProductName = New System.Windows.Forms.Label
+        Me.lblProductName = New System.Windows.Forms.Label
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
         Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel
         Me.Label2 = New System.Windows.Forms.Label
@@ -55,22 +55,22 @@ Partial Class frmMoveReport
         Me.TableLayoutPanel6.SuspendLayout()
         Me.SuspendLayout()
         '
-        'ProductName
+        'lblProductName
         '
-        Me.ProductName.AutoSize = True
-        Me.ProductName.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
-        Me.ProductName.Location = New System.Drawing.Point(3, 0)
-        Me.ProductName.Name = "ProductName"
-        Me.ProductName.Size = New System.Drawing.Size(308, 17)
-        Me.ProductName.TabIndex = 0
-        Me.ProductName.Text = "Наименование товара (арт. № 000-000)"
+        Me.lblProductName.AutoSize = True
+        Me.lblProductName.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.lblProductName.Location = New System.Drawing.Point(3, 0)
+        Me.lblProductName.Name = "lblProductName"
+        Me.lblProductName.Size = New System.Drawing.Size(308, 17)
+        Me.lblProductName.TabIndex = 0
+        Me.lblProductName.Text = "Наименование товара (арт. № 000-000)"
         '
         'TableLayoutPanel1
         '
         Me.TableLayoutPanel1.ColumnCount = 1
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.TableLayoutPanel2, 0, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.ProductName, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblProductName, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 2)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
@@ -336,7 +336,7 @@ Partial Class frmMoveReport
     Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents lblPleaseWait As System.Windows.Forms.Label
-    Public WithEvents ProductName As System.Windows.Forms.Label
+    Public WithEvents lblProductName As System.Windows.Forms.Label
     Friend WithEvents btnCancel As System.Windows.Forms.Button
 End Class
 End Namespace

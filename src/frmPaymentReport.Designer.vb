@@ -37,7 +37,7 @@ Partial Class frmPaymentReport
         Me.DateEnd = New System.Windows.Forms.DateTimePicker
         Me.btnShow = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
-        Me.ProductName = New System.Windows.Forms.Label
+        Me.lblProductName = New System.Windows.Forms.Label
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.dgvReport = New System.Windows.Forms.DataGridView
         Me.DataGridViewButtonColumn1 = New System.Windows.Forms.DataGridViewButtonColumn
@@ -65,7 +65,7 @@ Partial Class frmPaymentReport
         Me.TableLayoutPanel1.ColumnCount = 1
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.TableLayoutPanel2, 0, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.ProductName, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblProductName, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 2)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
@@ -156,15 +156,15 @@ Partial Class frmPaymentReport
         Me.btnCancel.UseVisualStyleBackColor = True
         Me.btnCancel.Visible = False
         '
-        'ProductName
+        'lblProductName
         '
-        Me.ProductName.AutoSize = True
-        Me.ProductName.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
-        Me.ProductName.Location = New System.Drawing.Point(3, 0)
-        Me.ProductName.Name = "ProductName"
-        Me.ProductName.Size = New System.Drawing.Size(308, 17)
-        Me.ProductName.TabIndex = 0
-        Me.ProductName.Text = "Наименование товара (арт. № 000-000)"
+        Me.lblProductName.AutoSize = True
+        Me.lblProductName.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.lblProductName.Location = New System.Drawing.Point(3, 0)
+        Me.lblProductName.Name = "lblProductName"
+        Me.lblProductName.Size = New System.Drawing.Size(308, 17)
+        Me.lblProductName.TabIndex = 0
+        Me.lblProductName.Text = "Наименование товара (арт. № 000-000)"
         '
         'Panel1
         '
@@ -368,7 +368,7 @@ Partial Class frmPaymentReport
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents DateEnd As System.Windows.Forms.DateTimePicker
     Friend WithEvents btnShow As System.Windows.Forms.Button
-    Public WithEvents ProductName As System.Windows.Forms.Label
+    Public WithEvents lblProductName As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents tlpProgress As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel

@@ -244,7 +244,7 @@ Public Class frmProductEdit
         Dim frm As frmMoveReport = New frmMoveReport()
         ' The report form receives the product id through Tag.
         frm.Tag = Me.Tag
-        frm.ProductName.Text = Me.tbProductName.Text & " (арт. № " & Me.tbArticle.Text & ")"
+        frm.lblProductName.Text = Me.tbProductName.Text & " (арт. № " & Me.tbArticle.Text & ")"
         frm.Owner = Me
         frm.ShowDialog()
         frm.Dispose()
@@ -253,7 +253,7 @@ Public Class frmProductEdit
     Private Sub btnBookings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBookings.Click
         Dim frm As frmPaymentReport = New frmPaymentReport()
         frm.Tag = Me.Tag
-        frm.ProductName.Text = Me.tbProductName.Text & " (арт. № " & Me.tbArticle.Text & ")"
+        frm.lblProductName.Text = Me.tbProductName.Text & " (арт. № " & Me.tbArticle.Text & ")"
         frm.Owner = Me
         frm.ShowDialog()
         frm.Dispose()
@@ -292,7 +292,7 @@ Public Class frmProductEdit
     ''' <summary>
     ''' Count accepts only digits and backspace, so no sign or separator can be typed.
     ''' </summary>
-    Private Sub bCount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbCount.KeyPress
+    Private Sub tbCount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbCount.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = True

@@ -156,7 +156,7 @@ Public Class AdminTests
             edit.Show()
             d.Answer(Sub(f)
                          Dim report As frmMoveReport = CType(f, frmMoveReport)
-                         Assert.Equal("Ручка (арт. № A-1)", report.ProductName.Text)
+                         Assert.Equal("Ручка (арт. № A-1)", report.lblProductName.Text)
                          Assert.Equal({"Списано", "2"}, Cells(Assert.Single(report.dgvReport.Rows.Cast(Of DataGridViewRow))).Take(2))
                          report.DateStart.Value = Now.AddDays(-40)
                          report.btnShow.PerformClick()

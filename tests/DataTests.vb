@@ -19,10 +19,10 @@ Public Class DataTests
             Assert.Equal("Тетрадь", lm.GetRow("SELECT * FROM products WHERE article = 'B-2'")("product_name"))
             Assert.Equal(2L, lm.ExecuteScalar("SELECT COUNT(*) FROM products"))
             Assert.Equal(1, lm.GetRecordCount("SELECT * FROM products WHERE [count] > 5"))
-            Assert.Equal("Ручка", lm.GetFiled("SELECT * FROM products WHERE article = 'A-1'", "product_name"))
+            Assert.Equal("Ручка", lm.GetField("SELECT * FROM products WHERE article = 'A-1'", "product_name"))
             cmd = New OleDb.OleDbCommand("SELECT * FROM products WHERE article = ?")
             cmd.Parameters.AddWithValue("@article", "B-2")
-            Assert.Equal(New Object() {25.5, 3L}, lm.GetFileds(cmd, {"price", "count"}))
+            Assert.Equal(New Object() {25.5, 3L}, lm.GetFields(cmd, {"price", "count"}))
         End Using
     End Sub
 
@@ -47,9 +47,9 @@ Public Class DataTests
         NewDatabase()
         Using lm As New LiteManager
             Assert.Null(lm.GetRow("SELECT * FROM products"))
-            Assert.Null(lm.GetFileds("SELECT * FROM products", {"article"}))
-            Assert.Null(lm.GetFiled("SELECT * FROM products", "article"))
-            Assert.Null(lm.GetFiled(New OleDb.OleDbCommand("SELECT * FROM products"), "article"))
+            Assert.Null(lm.GetFields("SELECT * FROM products", {"article"}))
+            Assert.Null(lm.GetField("SELECT * FROM products", "article"))
+            Assert.Null(lm.GetField(New OleDb.OleDbCommand("SELECT * FROM products"), "article"))
             Assert.Null(lm.ExecuteScalar("SELECT article FROM products"))
             Assert.NotNull(Assert.Throws(Of Exception)(Sub() lm.GetTable("SELECT * FROM nowhere")).InnerException)
         End Using
