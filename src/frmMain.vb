@@ -632,7 +632,7 @@ Public Class frmMain
                     iCountOfIteration = ProgressBar1.Maximum * 20 / 100
                 End If
 
-                Dim index As Integer = 0
+                Dim rowParity As Integer = 0
                 For Each row As DataRow In tbl.Rows
                     dgvSearchResult.Rows.Add( _
                         row("article"), _
@@ -647,8 +647,8 @@ Public Class frmMain
                     ' Tag holds id_products. Every later stock query and the sale itself use it.
                     dgvSearchResult.Rows(dgvSearchResult.Rows.Count - 1).Tag = row("id_products")
 
-                    ' index toggles between 0 and 1 to alternate the quantity cell colour.
-                    If index = 1 Then
+                    ' rowParity toggles between 0 and 1 to alternate the quantity cell colour.
+                    If rowParity = 1 Then
                         dgvSearchResult.Rows(dgvSearchResult.Rows.Count - 1).Cells(4).Style.BackColor = Color.FromArgb(250, 230, 230)
                     Else
                         dgvSearchResult.Rows(dgvSearchResult.Rows.Count - 1).Cells(4).Style.BackColor = Color.FromArgb(250, 220, 220)
@@ -667,8 +667,8 @@ Public Class frmMain
                         Application.DoEvents()
                     End If
 
-                    index += 1
-                    If index > 1 Then index = 0
+                    rowParity += 1
+                    If rowParity > 1 Then rowParity = 0
 
                 Next
 
@@ -740,7 +740,7 @@ Public Class frmMain
                     iCountOfIteration = ProgressBar1.Maximum * 20 / 100
                 End If
 
-                Dim index As Integer = 0
+                Dim rowParity As Integer = 0
                 For Each row As DataRow In tbl.Rows
                     dgvSearchResult.Rows.Add( _
                         row("article"), _
@@ -757,7 +757,7 @@ Public Class frmMain
                         If dgvSelected.Rows(i).Tag = row("id_products") Then aSelectedIndex(i) = dgvSearchResult.Rows.Count - 1
                     Next
 
-                    If index = 1 Then
+                    If rowParity = 1 Then
                         dgvSearchResult.Rows(dgvSearchResult.Rows.Count - 1).Cells(4).Style.BackColor = Color.FromArgb(250, 230, 230)
                     Else
                         dgvSearchResult.Rows(dgvSearchResult.Rows.Count - 1).Cells(4).Style.BackColor = Color.FromArgb(250, 220, 220)
@@ -774,8 +774,8 @@ Public Class frmMain
                         Application.DoEvents()
                     End If
 
-                    index += 1
-                    If index > 1 Then index = 0
+                    rowParity += 1
+                    If rowParity > 1 Then rowParity = 0
 
                 Next
 

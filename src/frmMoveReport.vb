@@ -16,7 +16,7 @@ Public Class frmMoveReport
         tlpProgress.Visible = True
         dgvReport.Visible = False
         btnShow.Enabled = False
-        Dim id As Integer = 0
+        Dim counter As Integer = 0
         Try
             dgvReport.Rows.Clear()
             Using lm As New LiteManager
@@ -32,7 +32,7 @@ Public Class frmMoveReport
                 ProgressBar1.Value = 0
                 ProgressBar1.Maximum = lTable.Rows.Count
                 Dim iter As Integer = 0
-                Dim iter_sh2 As Integer = 0
+                Dim rowParity As Integer = 0
                 ' Sets how often the bar repaints. For example, 2000 rows give iter 200, so it
                 ' updates every 200 rows. At 1000 rows or fewer, iter stays 0 and it updates every
                 ' row.
@@ -42,7 +42,7 @@ Public Class frmMoveReport
                     iter = CInt(ProgressBar1.Maximum * 20 / 100)
                 End If
                 Dim oldDate As Date = New Date(1, 1, 1)
-                Dim sh3 As Boolean = False
+                Dim dayShaded As Boolean = False
                 For Each r As DataRow In lTable.Rows
                     dgvReport.Rows.Add(New Object() {If(r("type") = -1, "Списано", "Приход"), r("count"), r("date_created")})
                     If r("type") = -1 Then
@@ -53,24 +53,24 @@ Public Class frmMoveReport
                     ' Year 1 means no previous row, so the first row never toggles. Rows come
                     ' newest first, so each change of day flips the shading.
                     If oldDate.Year <> 1 AndAlso DateAndTime.DateDiff(DateInterval.Day, oldDate, CDate(r("date_created"))) <> 0 Then
-                        sh3 = Not sh3
+                        dayShaded = Not dayShaded
                     End If
-                    ' iter_sh2 alternates 0,1 on every row, so rows within a shaded day alternate
+                    ' rowParity alternates 0,1 on every row, so rows within a shaded day alternate
                     ' Wheat and OldLace. Unshaded days keep the grid's White/WhiteSmoke.
-                    If sh3 Then
-                        If iter_sh2 = 1 Then
+                    If dayShaded Then
+                        If rowParity = 1 Then
                             dgvReport.Rows(dgvReport.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Wheat
                         Else
                             dgvReport.Rows(dgvReport.Rows.Count - 1).DefaultCellStyle.BackColor = Color.OldLace
                         End If
                     End If
-                    id += 1
-                    If iter <= 0 OrElse id Mod iter = 0 Then
-                        ProgressBar1.Value = id
+                    counter += 1
+                    If iter <= 0 OrElse counter Mod iter = 0 Then
+                        ProgressBar1.Value = counter
                         Application.DoEvents()
                     End If
-                    iter_sh2 += 1
-                    If iter_sh2 > 1 Then iter_sh2 = 0
+                    rowParity += 1
+                    If rowParity > 1 Then rowParity = 0
                     ' Updated only after the comparison above, so it holds the previous row's
                     ' date.
                     DateTime.TryParse(CStr(r("date_created")), oldDate)

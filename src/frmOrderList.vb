@@ -59,18 +59,18 @@ Public Class frmOrderList
                 Dim dt As DataTable = db.GetTable(cmd)
 
                 Dim idx As Integer = 1
-                Dim scat As String = ""
+                Dim positions As String = ""
 
                 For Each r As DataRow In dt.Rows
                     dgvSelected.Rows.Add(idx, r("article"), r("product_name"), r("price"), r("count"), r("price") * r("count"))
                     sum += r("price") * r("count")
 
-                    scat &= String.Format("<tr><td style='text-align:center'>{0}.</td><td style='text-align:center'>{1}</td><td style='text-align:left'>{2}</td><td style='text-align:center'>{3}</td><td style='text-align:center'>{4}</td><td style='text-align:center'>{5}</td></tr>", idx, r("article"), r("product_name"), CDbl(r("price")).ToString("##,###,##0.00"), r("count"), CDbl(r("price") * r("count")).ToString("##,###,##0.00"))
+                    positions &= String.Format("<tr><td style='text-align:center'>{0}.</td><td style='text-align:center'>{1}</td><td style='text-align:left'>{2}</td><td style='text-align:center'>{3}</td><td style='text-align:center'>{4}</td><td style='text-align:center'>{5}</td></tr>", idx, r("article"), r("product_name"), CDbl(r("price")).ToString("##,###,##0.00"), r("count"), CDbl(r("price") * r("count")).ToString("##,###,##0.00"))
 
                     idx += 1
                 Next
 
-                _Print = _Print.Replace("{2}", scat)
+                _Print = _Print.Replace("{2}", positions)
                 ' Rows.Count equals the item count only because users cannot add rows, so the grid
                 ' has no blank new row.
                 _Print = _Print.Replace("{3}", dgvSelected.Rows.Count)

@@ -32,7 +32,7 @@ Public Class frmPaymentReport
         Try
             dgvReport.Rows.Clear()
 
-            Using gm As LiteManager = New LiteManager
+            Using lm As LiteManager = New LiteManager
                 Dim comm As OleDb.OleDbCommand
                 Dim table As DataTable
 
@@ -46,22 +46,22 @@ Public Class frmPaymentReport
                 comm.Parameters.Add("@ds", OleDb.OleDbType.Date).Value = DateStart.Value
                 comm.Parameters.Add("@de", OleDb.OleDbType.Date).Value = DateEnd.Value
 
-                table = gm.GetTable(comm)
+                table = lm.GetTable(comm)
                 ' Lets the progress panel paint, because the query runs on the UI thread.
                 Application.DoEvents()
 
                 Dim rows As Integer
                 Dim percent As Integer
-                Dim brush As Boolean
+                Dim dayShaded As Boolean
                 Dim lastdate As Date
-                Dim sw As Byte
+                Dim rowParity As Byte
 
                 ProgressBar1.Value = 0
                 ProgressBar1.Maximum = table.Rows.Count
 
                 percent = 0
                 rows = 0
-                sw = 0
+                rowParity = 0
                 ' Sets how often the bar is redrawn. For example, 2000 rows gives a step of 200
                 ' and 6000 rows gives 1200. With 1000 rows or fewer, the step stays 0 and every
                 ' row updates the bar.
@@ -72,7 +72,7 @@ Public Class frmPaymentReport
                 End If
 
                 lastdate = New Date
-                brush = False
+                dayShaded = False
 
 
                 For Each r As DataRow In table.Rows
@@ -87,13 +87,13 @@ Public Class frmPaymentReport
                     ' A lastdate in year 1 means no earlier row, so the first row never toggles
                     ' the shading. After that, the shading flips on every change of day.
                     If lastdate.Year <> 1 AndAlso DateDiff(DateInterval.Day, lastdate, CDate(r.Item("date_created"))) <> 0 Then
-                        brush = Not brush
+                        dayShaded = Not dayShaded
                     End If
 
-                    ' Only every other day is tinted. Within such a day, sw alternates Wheat and
-                    ' OldLace per row. Other days keep the grid's White/WhiteSmoke alternation.
-                    If brush Then
-                        If sw = 1 Then
+                    ' Only every other day is tinted. Within such a day, rowParity alternates Wheat
+                    ' and OldLace per row. Other days keep the grid's White/WhiteSmoke alternation.
+                    If dayShaded Then
+                        If rowParity = 1 Then
                             dgvReport.Rows(dgvReport.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Wheat
                         Else
                             dgvReport.Rows(dgvReport.Rows.Count - 1).DefaultCellStyle.BackColor = Color.OldLace
@@ -106,9 +106,9 @@ Public Class frmPaymentReport
                         Application.DoEvents()
                     End If
 
-                    sw = sw + 1
-                    If sw > 1 Then
-                        sw = 0
+                    rowParity = rowParity + 1
+                    If rowParity > 1 Then
+                        rowParity = 0
                     End If
 
                     ' If parsing fails, lastdate falls back to year 1, so the next row will not
@@ -145,8 +145,8 @@ Public Class frmPaymentReport
         ' Кнопка Печать
         If e.ColumnIndex = 5 AndAlso e.RowIndex >= 0 Then
             Try
-                Dim xText As String = ""
-                Using gm As LiteManager = New LiteManager
+                Dim html As String = ""
+                Using lm As LiteManager = New LiteManager
                     Dim rnum As Integer
                     Dim table As DataTable
                     Dim row As DataRow
@@ -155,21 +155,21 @@ Public Class frmPaymentReport
                     Dim total As Double
                     Dim item As DataRow
 
-                    xText = My.Resources.Check
+                    html = My.Resources.Check
 
                     comm = New OleDb.OleDbCommand("SELECT * FROM bookings WHERE id_bookings = ?")
                     comm.Parameters.Add("@id_bookings", OleDb.OleDbType.Integer).Value = dgvReport.Rows(e.RowIndex).Tag
-                    row = gm.GetRow(comm)
+                    row = lm.GetRow(comm)
                     ' Placeholders are filled with Replace, not String.Format, so other braces in
                     ' the HTML template survive.
-                    xText = xText.Replace("{0}", CInt(row.Item("id_bookings")).ToString("d5"))
-                    xText = xText.Replace("{1}", CDate(row.Item("date_created")).ToShortDateString)
+                    html = html.Replace("{0}", CInt(row.Item("id_bookings")).ToString("d5"))
+                    html = html.Replace("{1}", CDate(row.Item("date_created")).ToShortDateString)
 
                     total = 0
                     comm = New OleDb.OleDbCommand("SELECT bookings_items.*, products.article, products.product_name FROM bookings_items INNER JOIN products ON products.id_products = bookings_items.id_products WHERE id_bookings = ? ORDER BY id_bookings_items ASC")
                     comm.Parameters.Add("@id_bookings", OleDb.OleDbType.Integer).Value = dgvReport.Rows(e.RowIndex).Tag
 
-                    table = gm.GetTable(comm)
+                    table = lm.GetTable(comm)
 
                     rnum = 1
                     positions = ""
@@ -181,15 +181,15 @@ Public Class frmPaymentReport
                                                      rnum, item.Item("article"), item.Item("product_name"), CDbl(item.Item("price")).ToString("##,###,##0.00"), item.Item("count"), CDbl(item.Item("price") * item.Item("count")).ToString("##,###,##0.00"))
                         rnum += 1
                     Next
-                    xText = xText.Replace("{2}", positions)
-                    xText = xText.Replace("{3}", CStr(table.Rows.Count))
-                    xText = xText.Replace("{4}", MoneyToWord(total, 0))
-                    xText = xText.Replace("{5}", total.ToString("##,###,##0.00"))
+                    html = html.Replace("{2}", positions)
+                    html = html.Replace("{3}", CStr(table.Rows.Count))
+                    html = html.Replace("{4}", MoneyToWord(total, 0))
+                    html = html.Replace("{5}", total.ToString("##,###,##0.00"))
                 End Using
                 Using fs As FileStream = New FileStream(Path.Combine(__TempFolder, "myshop-iii-" & dgvReport.Rows(e.RowIndex).Tag.ToString & ".html"), FileMode.Create, FileAccess.Write, FileShare.Read)
                     ' The file is written in code page 1251.
                     Using sw As StreamWriter = New StreamWriter(fs, Encoding.GetEncoding(1251))
-                        sw.Write(xText)
+                        sw.Write(html)
                     End Using
                 End Using
 

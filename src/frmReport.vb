@@ -29,7 +29,7 @@ Public Class frmReport
 
                 Dim processStepper As Integer = 0
                 Dim counter As Integer = 0
-                Dim cc As Integer = 0
+                Dim rowParity As Integer = 0
 
                 ' Sets how often the bar is updated: for 2000 rows it moves every 200 rows, and
                 ' above 5000 rows every 20%. At 1000 rows or fewer, or exactly 5000, it stays 0
@@ -40,8 +40,8 @@ Public Class frmReport
                     processStepper = ProgressBar1.Maximum * 20 / 100
                 End If
 
-                Dim dateTemplate As Date = New Date
-                Dim changeDayCounter As Boolean = False
+                Dim lastDate As Date = New Date
+                Dim dayShaded As Boolean = False
 
                 ' Rows come newest first, so each day's receipts sit next to each other. The day
                 ' shading below depends on that order.
@@ -54,15 +54,15 @@ Public Class frmReport
 
                     ' A year of 1 means there is no previous row yet, so the first row never flips
                     ' the shading.
-                    If dateTemplate.Year <> 1 Then
-                        If DateDiff(DateInterval.Day, dateTemplate, row("date_created")) <> 0 Then
-                            changeDayCounter = Not changeDayCounter
+                    If lastDate.Year <> 1 Then
+                        If DateDiff(DateInterval.Day, lastDate, row("date_created")) <> 0 Then
+                            dayShaded = Not dayShaded
                         End If
                     End If
-                    ' Every other day is tinted, and within a tinted day cc alternates the two
-                    ' colours row by row. Other days keep the grid's white and WhiteSmoke styles.
-                    If changeDayCounter Then
-                        If cc = 1 Then
+                    ' Every other day is tinted, and within a tinted day rowParity alternates the
+                    ' two colours row by row. Other days keep the grid's white and WhiteSmoke styles.
+                    If dayShaded Then
+                        If rowParity = 1 Then
                             dgvReport.Rows(dgvReport.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Wheat
                         Else
                             dgvReport.Rows(dgvReport.Rows.Count - 1).DefaultCellStyle.BackColor = Color.OldLace
@@ -74,12 +74,12 @@ Public Class frmReport
                         ProgressBar1.Value = counter
                         Application.DoEvents()
                     End If
-                    cc += 1
-                    If cc > 1 Then cc = 0
+                    rowParity += 1
+                    If rowParity > 1 Then rowParity = 0
 
-                    ' If parsing fails, dateTemplate is reset to year 1, so the next row skips the
+                    ' If parsing fails, lastDate is reset to year 1, so the next row skips the
                     ' day check.
-                    DateTime.TryParse(row("date_created"), dateTemplate)
+                    DateTime.TryParse(row("date_created"), lastDate)
                 Next
 
             End Using
@@ -134,16 +134,16 @@ Public Class frmReport
                     Dim dt2 As DataTable = db.GetTable(cmd)
 
                     Dim indexRow As Integer = 1
-                    Dim numWord As String = ""
+                    Dim positions As String = ""
                     For Each dr2 As DataRow In dt2.Rows
                         ' This uses the same price * count formula as the summ column in the
                         ' report.
                         summBookings += (dr2("price") * dr2("count"))
 
-                        numWord &= String.Format("<tr><td style='text-align:center'>{0}.</td><td style='text-align:center'>{1}</td><td style='text-align:left'>{2}</td><td style='text-align:center'>{3}</td><td style='text-align:center'>{4}</td><td style='text-align:center'>{5}</td></tr>", indexRow, dr2("article"), dr2("product_name"), CDbl(dr2("price")).ToString("##,###,##0.00"), dr2("count"), (CDbl(dr2("price") * dr2("count")).ToString("##,###,##0.00")))
+                        positions &= String.Format("<tr><td style='text-align:center'>{0}.</td><td style='text-align:center'>{1}</td><td style='text-align:left'>{2}</td><td style='text-align:center'>{3}</td><td style='text-align:center'>{4}</td><td style='text-align:center'>{5}</td></tr>", indexRow, dr2("article"), dr2("product_name"), CDbl(dr2("price")).ToString("##,###,##0.00"), dr2("count"), (CDbl(dr2("price") * dr2("count")).ToString("##,###,##0.00")))
                         indexRow += 1
                     Next
-                    html = html.Replace("{2}", numWord)
+                    html = html.Replace("{2}", positions)
                     html = html.Replace("{3}", dt2.Rows.Count)
                     html = html.Replace("{4}", MoneyToWord(summBookings, 0))
                     html = html.Replace("{5}", summBookings.ToString("##,###,##0.00"))
@@ -152,8 +152,8 @@ Public Class frmReport
                 ' One file per receipt id, so printing the same receipt again overwrites its file.
                 Using temphtmlstream As New FileStream(Path.Combine(__TempFolder, "myshop-ii-" & dgvReport.Rows(e.RowIndex).Tag.ToString & ".html"), FileMode.Create, FileAccess.Write, FileShare.Read)
                     ' The page is written in code page 1251 for its Cyrillic text.
-                    Using cf1 As New StreamWriter(temphtmlstream, System.Text.Encoding.GetEncoding(1251))
-                        cf1.Write(html)
+                    Using sw As New StreamWriter(temphtmlstream, System.Text.Encoding.GetEncoding(1251))
+                        sw.Write(html)
                     End Using
                 End Using
 
